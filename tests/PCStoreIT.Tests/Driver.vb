@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Drives the real forms on the test's thread and answers the modal dialogs that they open, the
 ''' way a user would, from a timer that ticks inside the dialogs' own message loops. A dialog that
@@ -9,7 +7,7 @@ Friend Class Driver
     Implements IDisposable
 
     Public ReadOnly Seen As New List(Of String)
-    Public ReadOnly Faults As New List(Of String)
+    Private ReadOnly mFaults As New List(Of String)
     Private ReadOnly mSteps As New Queue(Of Action(Of Form))
     Private ReadOnly mAnswered As New List(Of Form)
     Private ReadOnly mExcluded As Form
@@ -31,8 +29,8 @@ Friend Class Driver
         inAction()
         mTimer.Stop()
         Application.DoEvents()
-        If mSteps.Count > 0 Then Faults.Add(mSteps.Count & " expected dialog(s) never opened")
-        Assert.Empty(Faults)
+        If mSteps.Count > 0 Then mFaults.Add(mSteps.Count & " expected dialog(s) never opened")
+        Assert.Empty(mFaults)
     End Sub
 
     Private Sub mTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mTimer.Tick
@@ -46,7 +44,7 @@ Friend Class Driver
             ' a bounded wait.
             If mWaitedSince = Date.MaxValue Then mWaitedSince = Now
             If Now.Subtract(mWaitedSince).TotalSeconds < 3 Then Return
-            Faults.Add("dialog left open: " & DialogText(oTarget))
+            mFaults.Add("dialog left open: " & DialogText(oTarget))
             oTarget.Close()
         Else
             mAnswered.Add(oTarget)
@@ -54,7 +52,7 @@ Friend Class Driver
             Try
                 mSteps.Dequeue()(oTarget)
             Catch ex As Exception
-                Faults.Add(DialogText(oTarget) & ": " & ex.Message)
+                mFaults.Add(DialogText(oTarget) & ": " & ex.Message)
                 oTarget.Close()
             End Try
         End If
@@ -62,7 +60,7 @@ Friend Class Driver
     End Sub
 
     ''' <summary>The caption and the message or labels of a dialog.</summary>
-    Public Shared Function DialogText(ByVal inForm As Form) As String
+    Private Shared Function DialogText(ByVal inForm As Form) As String
         Dim oField = inForm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Dim sText As String = inForm.Text & "|"
         If oField IsNot Nothing Then sText &= CStr(oField.GetValue(inForm))
