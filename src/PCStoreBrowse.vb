@@ -25,11 +25,11 @@ Public Class PCStoreBrowse
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
         ' Set a file
         Try
-            ' SelectedItem is Nothing after the list is cleared; the catch then keeps the previous
-            ' file name.
+            ' SelectedItem is Nothing after the list is cleared; the catch then clears the file
+            ' name, so OK with nothing selected picks no file.
             msFileName = ListBox1.SelectedItem.ToString
         Catch
-            '' do nothing
+            msFileName = ""
         End Try
     End Sub
 
@@ -46,7 +46,7 @@ Public Class PCStoreBrowse
             For Each f In objDir.GetFiles("*" & txtFilter.Text & "*")
                 ' The check is case-sensitive, so only names ending in upper-case ".XML" are
                 ' listed and "shop.xml" is skipped.
-                If f.Name.Substring(f.Name.Length - FILE_EXT.Length) = FILE_EXT Then
+                If f.Name.EndsWith(FILE_EXT, StringComparison.Ordinal) Then
                     ListBox1.Items.Add(f.Name)
                     intQty += 1
                 End If

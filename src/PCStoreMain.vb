@@ -107,7 +107,13 @@ Public Class PCStoreMain
 
         ' If the file yields no table, the first lookup in ShowCurrentRow fails and its catch
         ' shows the error box.
-        mdsFilesDataSet.ReadXml(inFile)
+        Try
+            mdsFilesDataSet.ReadXml(inFile)
+        Catch ex As Exception
+            ' A file that is not well-formed XML is reported and left closed.
+            MsgBox("Error while reading " & inFile, MsgBoxStyle.Critical, "Error")
+            CloseFile()
+        End Try
 
         mnCurrentRow = 0
         ShowCurrentRow()
@@ -273,7 +279,7 @@ Public Class PCStoreMain
                     ' Only title or description edits lead to a save prompt.
                     mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.ID) = txtID.Text
                     mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.EntryDate) = txtDate.Text
-                    If Not mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.Description) = txtDesc.Text Then
+                    If Not mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.Description).ToString = txtDesc.Text Then
                         mbFilechanged = True
                         mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.Description) = txtDesc.Text
                     End If
@@ -314,10 +320,10 @@ Public Class PCStoreMain
                 mdsFilesDataSet.Tables(TABLE_NAME).Rows.Add()
                 mnCurrentRow = mdsFilesDataSet.Tables(0).Rows.Count - 1
                 ShowCurrentRow()
+                mbFilechanged = True
             Else
                 MsgBox("Please add a title to this record before adding another record", MsgBoxStyle.Critical, "Warning")
             End If
-            mbFilechanged = True
         End If
     End Sub
 
