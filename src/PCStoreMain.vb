@@ -32,7 +32,7 @@ Public Class PCStoreMain
     ''' The table is addressed by position, not by name, so every lookup uses the first table in the
     ''' DataSet, whatever the XML calls it.
     ''' </summary>
-    Const TABLE_NAME As Integer = 0
+    Const TABLE_INDEX As Integer = 0
 #Region "Enums"
     ''' <summary>
     ''' The member order is the column position: Title 0, ID 1, EntryDate 2, Description 3. A file's
@@ -64,7 +64,7 @@ Public Class PCStoreMain
         If msFileName <> "" Then
             ' The position is shown 1-based. For example, index 2 in a 5-row file reads "3 of 5 in
             ' " followed by the path.
-            Me.Text = TITLE_TEXT & (mnCurrentRow + 1).ToString & " of " & mdsFilesDataSet.Tables(TABLE_NAME).Rows.Count & " in " & msFileName
+            Me.Text = TITLE_TEXT & (mnCurrentRow + 1).ToString & " of " & mdsFilesDataSet.Tables(TABLE_INDEX).Rows.Count & " in " & msFileName
         Else
             Me.Text = TITLE_TEXT & " No file open"
         End If
@@ -201,12 +201,12 @@ Public Class PCStoreMain
             If msFileName.Trim <> "" Then
                 ' A missing date falls back to the current time. Once SaveCurrentRow writes it
                 ' back, the date is fixed.
-                txtDate.Text = GetDefaultData(mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.EntryDate).ToString(), Now.ToString)
+                txtDate.Text = GetDefaultData(mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow)(COLUMN.EntryDate).ToString(), Now.ToString)
                 ' A missing ID is built from the 1-based position and the date. For example, index
                 ' 4 gives "5: " followed by the date.
-                txtID.Text = GetDefaultData(mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.ID).ToString(), (mnCurrentRow + 1).ToString & ": " & txtDate.Text)
-                txtTitle.Text = mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.Title).ToString
-                txtDesc.Text = mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.Description).ToString
+                txtID.Text = GetDefaultData(mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow)(COLUMN.ID).ToString(), (mnCurrentRow + 1).ToString & ": " & txtDate.Text)
+                txtTitle.Text = mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow)(COLUMN.Title).ToString
+                txtDesc.Text = mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow)(COLUMN.Description).ToString
                 If txtTitle.Text <> "" Then
                     txtDesc.Focus()
                     txtDesc.SelectionStart = txtDesc.Text.Length
@@ -239,7 +239,7 @@ Public Class PCStoreMain
             SaveCurrentRow()
             ' Next on the last row appends a row through AddRow. AddRow refuses while the title is
             ' empty, and then the current row stays.
-            If mnCurrentRow < (mdsFilesDataSet.Tables(TABLE_NAME).Rows.Count - 1) Then
+            If mnCurrentRow < (mdsFilesDataSet.Tables(TABLE_INDEX).Rows.Count - 1) Then
                 mnCurrentRow += 1
             Else
                 AddRow()
@@ -264,24 +264,24 @@ Public Class PCStoreMain
             If msFileName.Trim <> "" Then
                 ' A DBNull title marks a row made by AddRow's empty Rows.Add. All four fields are
                 ' copied in, and the file counts as changed.
-                If mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.Title) Is System.DBNull.Value Then
+                If mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow)(COLUMN.Title) Is System.DBNull.Value Then
                     mbFilechanged = True
-                    mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.Title) = txtTitle.Text
-                    mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.ID) = txtID.Text
-                    mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.EntryDate) = txtDate.Text
-                    mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.Description) = txtDesc.Text
+                    mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow)(COLUMN.Title) = txtTitle.Text
+                    mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow)(COLUMN.ID) = txtID.Text
+                    mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow)(COLUMN.EntryDate) = txtDate.Text
+                    mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow)(COLUMN.Description) = txtDesc.Text
                 Else
-                    If Not mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.Title) = txtTitle.Text Then
+                    If Not mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow)(COLUMN.Title) = txtTitle.Text Then
                         mbFilechanged = True
-                        mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.Title) = txtTitle.Text
+                        mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow)(COLUMN.Title) = txtTitle.Text
                     End If
                     ' ID and date are written back on every call without setting mbFilechanged.
                     ' Only title or description edits lead to a save prompt.
-                    mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.ID) = txtID.Text
-                    mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.EntryDate) = txtDate.Text
-                    If Not mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.Description).ToString = txtDesc.Text Then
+                    mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow)(COLUMN.ID) = txtID.Text
+                    mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow)(COLUMN.EntryDate) = txtDate.Text
+                    If Not mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow)(COLUMN.Description).ToString = txtDesc.Text Then
                         mbFilechanged = True
-                        mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow)(COLUMN.Description) = txtDesc.Text
+                        mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow)(COLUMN.Description) = txtDesc.Text
                     End If
                 End If
             End If
@@ -317,7 +317,7 @@ Public Class PCStoreMain
             If txtTitle.Text <> "" Then
                 ' A row added with no values has DBNull in every cell, which is what
                 ' SaveCurrentRow tests for.
-                mdsFilesDataSet.Tables(TABLE_NAME).Rows.Add()
+                mdsFilesDataSet.Tables(TABLE_INDEX).Rows.Add()
                 mnCurrentRow = mdsFilesDataSet.Tables(0).Rows.Count - 1
                 ShowCurrentRow()
                 mbFilechanged = True
@@ -330,10 +330,10 @@ Public Class PCStoreMain
     Private Sub DeleteCurrentRow()
         If msFileName.Trim <> "" Then
             If MsgBox("Are you sure you want to delete the current record?", MsgBoxStyle.YesNo, "Question") = MsgBoxResult.Yes Then
-                mdsFilesDataSet.Tables(TABLE_NAME).Rows(mnCurrentRow).Delete()
+                mdsFilesDataSet.Tables(TABLE_INDEX).Rows(mnCurrentRow).Delete()
                 ' When the deleted row was the last one, the index is pulled back so it stays in
                 ' range.
-                If mnCurrentRow = mdsFilesDataSet.Tables(TABLE_NAME).Rows.Count Then
+                If mnCurrentRow = mdsFilesDataSet.Tables(TABLE_INDEX).Rows.Count Then
                     mnCurrentRow -= 1
                 End If
                 mbFilechanged = True
@@ -446,7 +446,7 @@ Public Class PCStoreMain
             Dim bFoundIt As Boolean = False
             Dim bFoundOne As Boolean = False
             nRow = inCurrentRow
-            Do While nRow <= (mdsFilesDataSet.Tables(TABLE_NAME).Rows.Count - 1) And Not bFoundIt
+            Do While nRow <= (mdsFilesDataSet.Tables(TABLE_INDEX).Rows.Count - 1) And Not bFoundIt
                 bFoundIt = IsTextInRow(inText, nRow)
                 If bFoundIt Then
                     mnCurrentRow = nRow
@@ -465,9 +465,9 @@ Public Class PCStoreMain
         Dim sTitle As String = ""
         Dim sDesc As String = ""
         Dim bFoundIt As Boolean = False
-        If inRow <= (mdsFilesDataSet.Tables(TABLE_NAME).Rows.Count - 1) Then
-            sTitle = mdsFilesDataSet.Tables(TABLE_NAME).Rows(inRow)(COLUMN.Title).ToString
-            sDesc = mdsFilesDataSet.Tables(TABLE_NAME).Rows(inRow)(COLUMN.Description).ToString
+        If inRow <= (mdsFilesDataSet.Tables(TABLE_INDEX).Rows.Count - 1) Then
+            sTitle = mdsFilesDataSet.Tables(TABLE_INDEX).Rows(inRow)(COLUMN.Title).ToString
+            sDesc = mdsFilesDataSet.Tables(TABLE_INDEX).Rows(inRow)(COLUMN.Description).ToString
 
             ' The title is checked before the description. A hit in either counts the same.
             If sTitle.IndexOf(inText) <> -1 Then
@@ -568,7 +568,7 @@ Public Class PCStoreMain
         If msFileName.Trim <> "" Then
             SaveCurrentRow()
             ' Count - 1 is the zero-based index of the last row.
-            mnCurrentRow = mdsFilesDataSet.Tables(TABLE_NAME).Rows.Count - 1
+            mnCurrentRow = mdsFilesDataSet.Tables(TABLE_INDEX).Rows.Count - 1
             ShowCurrentRow()
         End If
     End Sub
@@ -731,7 +731,7 @@ Public Class PCStoreMain
     Private Sub tsLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsLast.Click
         If msFileName.Trim <> "" Then
             SaveCurrentRow()
-            mnCurrentRow = mdsFilesDataSet.Tables(TABLE_NAME).Rows.Count - 1
+            mnCurrentRow = mdsFilesDataSet.Tables(TABLE_INDEX).Rows.Count - 1
             ShowCurrentRow()
         End If
 
