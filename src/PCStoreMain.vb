@@ -133,13 +133,13 @@ Public Class PCStoreMain
 
         ' Four unnamed columns get default names. Only their positions matter, and they must line
         ' up with the COLUMN enum.
-        mdsFilesDataSet.Tables(0).Columns.Add()
-        mdsFilesDataSet.Tables(0).Columns.Add()
-        mdsFilesDataSet.Tables(0).Columns.Add()
-        mdsFilesDataSet.Tables(0).Columns.Add()
+        mdsFilesDataSet.Tables(TABLE_INDEX).Columns.Add()
+        mdsFilesDataSet.Tables(TABLE_INDEX).Columns.Add()
+        mdsFilesDataSet.Tables(TABLE_INDEX).Columns.Add()
+        mdsFilesDataSet.Tables(TABLE_INDEX).Columns.Add()
 
         ' One blank row is created so that row 0 exists to show and to save into.
-        drDataRow = mdsFilesDataSet.Tables(0).Rows.Add
+        drDataRow = mdsFilesDataSet.Tables(TABLE_INDEX).Rows.Add
 
         ' Empty strings, not DBNull, so SaveCurrentRow compares values instead of treating the row
         ' as new.
@@ -318,7 +318,7 @@ Public Class PCStoreMain
                 ' A row added with no values has DBNull in every cell, which is what
                 ' SaveCurrentRow tests for.
                 mdsFilesDataSet.Tables(TABLE_INDEX).Rows.Add()
-                mnCurrentRow = mdsFilesDataSet.Tables(0).Rows.Count - 1
+                mnCurrentRow = mdsFilesDataSet.Tables(TABLE_INDEX).Rows.Count - 1
                 ShowCurrentRow()
                 mbFilechanged = True
             Else
