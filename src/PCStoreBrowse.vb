@@ -93,7 +93,7 @@ Public Class PCStoreBrowse
         Dim strAssembly = System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName
         ' FILES_FOLDER carries both slashes, so the result ends in "\XMLFiles\" and a name "shop"
         ' becomes "...\XMLFiles\shop.XML".
-        Dim Fpath As String = System.IO.Path.GetDirectoryName(strAssembly).ToString & FILES_FOLDER
+        Dim Fpath As String = System.IO.Path.GetDirectoryName(strAssembly) & FILES_FOLDER
         ' Add filename if provided
         If inFileName <> "" Then Fpath &= inFileName & FILE_EXT
         Return Fpath

@@ -122,14 +122,13 @@ Public Class PCStoreMain
     End Sub
 
     Private Sub MakeNewDataSet()
-        Dim dtDataTable As New DataTable
         Dim drDataRow As DataRow
 
         mdsFilesDataSet = Nothing
         mdsFilesDataSet = New DataSet
 
 
-        dtDataTable = mdsFilesDataSet.Tables.Add
+        mdsFilesDataSet.Tables.Add()
 
         ' Four unnamed columns get default names. Only their positions matter, and they must line
         ' up with the COLUMN enum.
@@ -351,9 +350,8 @@ Public Class PCStoreMain
             ' Clears the old state before msFileName is set, because CloseFile would wipe it.
             CloseFile()
             EnableEditing(True)
-            msFileName = sFileName
             Dim oBrowse As New PCStoreBrowse
-            msFileName = oBrowse.GetXMLFileFolder(msFileName)
+            msFileName = oBrowse.GetXMLFileFolder(sFileName)
             ' Writes the new file to the path resolved just above.
             MakeNewDataSet()
             ShowCurrentRow()
